@@ -226,20 +226,20 @@ Public Class WMSViewHold
             .Columns("doctype").Width = 35
             .Columns("docno").Width = 75
             .Columns("docdate").Width = 75
-            .Columns("InvoiceNo").Width = 75
-            .Columns("CustomerCode").Width = 70
-            .Columns("CustomerName").Width = 200
-            .Columns("ItemCode").Width = 70
-            .Columns("ItemDesc").Width = 200
-            .Columns("HoldQty").Width = 70
-            .Columns("ReleaseQty").Width = 70
-            .Columns("BalanceQty").Width = 70
+            .Columns("invoiceno").Width = 75
+            .Columns("customercode").Width = 70
+            .Columns("customername").Width = 200
+            .Columns("itemcode").Width = 70
+            .Columns("itemdesc").Width = 200
+            .Columns("holdqty").Width = 70
+            .Columns("releaseqty").Width = 70
+            .Columns("balanceqty").Width = 70
 
             ' ConvertToHtmlFile right-aligns exactly the columns aligned MiddleRight here.
             ' Changing this alignment also changes the printed layout.
-            .Columns("HoldQty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns("ReleaseQty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns("BalanceQty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("holdqty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("releaseqty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("balanceqty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         End With
 
