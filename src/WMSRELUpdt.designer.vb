@@ -41,6 +41,7 @@ Partial Class WMSRELUpdt
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.cmdDel = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.cmdPrnt = New System.Windows.Forms.ToolStripButton()
         Me.cmdExt = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.GridFind = New System.Windows.Forms.DataGridView()
@@ -157,7 +158,7 @@ Partial Class WMSRELUpdt
         '
         'ToolStrip
         '
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdNew, Me.cmdEdt, Me.ToolStripSeparator1, Me.cmdSav, Me.cmdRev, Me.ToolStripSeparator2, Me.cmdDel, Me.ToolStripSeparator3, Me.cmdExt, Me.ToolStripSeparator6})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdNew, Me.cmdEdt, Me.ToolStripSeparator1, Me.cmdSav, Me.cmdRev, Me.ToolStripSeparator2, Me.cmdDel, Me.ToolStripSeparator3, Me.cmdPrnt, Me.cmdExt, Me.ToolStripSeparator6})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 32)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Size = New System.Drawing.Size(1363, 43)
@@ -228,6 +229,16 @@ Partial Class WMSRELUpdt
         '
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 43)
+        '
+        'cmdPrnt
+        '
+        Me.cmdPrnt.Image = CType(resources.GetObject("cmdPrnt.Image"), System.Drawing.Image)
+        Me.cmdPrnt.ImageTransparentColor = System.Drawing.Color.Black
+        Me.cmdPrnt.Name = "cmdPrnt"
+        Me.cmdPrnt.Size = New System.Drawing.Size(45, 40)
+        Me.cmdPrnt.Tag = "F01-08"
+        Me.cmdPrnt.Text = "&Print"
+        Me.cmdPrnt.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'cmdExt
         '
@@ -695,6 +706,7 @@ Partial Class WMSRELUpdt
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents cmdDel As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdPrnt As System.Windows.Forms.ToolStripButton
     Friend WithEvents cmdExt As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents GridFind As System.Windows.Forms.DataGridView

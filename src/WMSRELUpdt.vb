@@ -1018,7 +1018,7 @@ sysend:
     ''' Reads the header with its lines and item details for the shown document. Nothing is rendered
     ''' when the query returns no rows.
     ''' </summary>
-    Private Sub cmdPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrnt.Click
         Dim rsData As DataTable
         TabControl1.SelectedTab = TabPage1
         Me.Cursor = Cursors.AppStarting
