@@ -401,6 +401,7 @@ Public Class WMSRELUpdt
         Dim mcurdate As Date
         TabControl1.SelectedTab = TabPage1
         If AddMode = Nothing Then
+            misErrors = Nothing
             mcurdate = vochdate.Value
             aDocDate = ""
             ' The latest postdate in adsetup is compared as text with the document date formatted
@@ -1028,7 +1029,7 @@ sysend:
         mQuery = mQuery & "a.footer1,a.footer2,"
         mQuery = mQuery & "b.tranno,b.locacode,b.itemcode,d.refitemcode,d.itemdesc,d.packsize,d.pkngunit,"
         mQuery = mQuery & "g.branddesc as itembrand,"
-        mQuery = mQuery & "b.qty,b.freeqty,b.rate,b.amount,b.discpct,b.discamnt,b.staxpct,b.staxamnt,b.netamnt "
+        mQuery = mQuery & "b.releaseqty as qty,b.freeqty,b.rate,b.amount,b.discpct,b.discamnt,b.staxpct,b.staxamnt,b.netamnt "
         mQuery = mQuery & "from (((((glmast" & sYearTag & " a "
         mQuery = mQuery & "left join wmstran" & sYearTag & " b on b.brancode=a.brancode and b.vochtype=a.vochtype and b.vochno=a.vochno) "
         ' The customer name is looked up in the reference branch, which matches the document's
