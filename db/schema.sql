@@ -78,7 +78,6 @@ create table wmstran (
     itemdesc text,
     holdqty numeric,
     releaseqty numeric,
-    qty numeric,
     freeqty numeric,
     rate numeric,
     amount numeric,

@@ -1238,7 +1238,7 @@ sysend:
         builder.Append("</td>")
 
         builder.Append("<td align='right' valign='top' style='border: solid 1px black;'>")
-        builder.Append(tholdqty.Text)
+        builder.Append(treleaseqty.Text)
         builder.Append("</td>")
 
         builder.Append("</tr>")

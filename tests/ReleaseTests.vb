@@ -192,8 +192,10 @@ Public Class ReleaseTests
 
     <Test>
     Public Sub PrintHandsTheReleaseNoteToTheReport()
+        ' A part release: 2 of the 6 bags and 3 of the 5 bottles still held.
         Dim frm = OnOutward()
-        frm.cmdDelivered.PerformClick()
+        frm.DataGridView1.Rows(0).Cells("releaseqty").Value = 2
+        frm.DataGridView1.Rows(1).Cells("releaseqty").Value = 3
         frm.cmdSav.PerformClick()
         Expect(Of ShowHTMLRpt)(Sub(r) r.Close())
         frm.cmdPrnt.PerformClick()
@@ -202,8 +204,11 @@ Public Class ReleaseTests
         Dim sHtml As String = CStr(CallPrivate(frm, "ConvertToHtmlFile", getdata(dsnCompType, dsnCompStr, CStr(ReadPrivate(frm, "mQuery")))))
         StringAssert.Contains("WMSREL - 2", sHtml)
         StringAssert.Contains("C001 Acme Traders", sHtml)
-        StringAssert.Contains(">ITM001</td><td align='left' valign='top' style='border: solid 1px blue;'>Basmati Rice 5kg</td><td align='left' valign='top' style='border: solid 1px blue;'>BAG</td><td align='right' valign='top' style='border: solid 1px blue;'>6</td>", sHtml)
+        StringAssert.Contains(">ITM001</td><td align='left' valign='top' style='border: solid 1px blue;'>Basmati Rice 5kg</td><td align='left' valign='top' style='border: solid 1px blue;'>BAG</td><td align='right' valign='top' style='border: solid 1px blue;'>2</td>", sHtml)
         StringAssert.Contains(">Sunflower Oil 1L<", sHtml)
+        ' The total under the quantity column adds up the released lines, not the quantities held.
+        StringAssert.Contains("solid 1px black;'>5</td>", sHtml)
+        StringAssert.DoesNotContain("solid 1px black;'>" & frm.tholdqty.Text & "</td>", sHtml)
 
         ' A release not saved yet has nothing to print.
         frm.cmdNew.PerformClick()
