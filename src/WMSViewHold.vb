@@ -127,7 +127,9 @@ Public Class WMSViewHold
         mQuery = mQuery + "sum(isnull(dt.holdqty,0)-isnull(dt.ReleaseQty,0)) as BalanceQty "
         mQuery = mQuery + "from ("
         mQuery = mQuery + "select b.BranCode,b.vochtype,b.Vochno,b.VochDate,"
-        mQuery = mQuery + "a.corrcode as CustomerCode,c.acctdesc as CustomerName,a.refno,"
+        ' A missing invoice number reads as the empty one that a release of the document stores,
+        ' so both fall into the same group.
+        mQuery = mQuery + "a.corrcode as CustomerCode,c.acctdesc as CustomerName,isnull(a.refno,'') as refno,"
         ' A decimal literal rather than plain 0, so this first branch gives ReleaseQty a column
         ' that can hold fractional released quantities from the second branch.
         mQuery = mQuery + "b.ItemCode,b.ItemDesc,isnull(b.HoldQty,0) as HoldQty,0000000000.0000 as ReleaseQty "
@@ -245,13 +247,13 @@ Public Class WMSViewHold
 
         Me.Cursor = Cursors.Default
 
-        ' Errors from the three sums are ignored. A box whose sum cannot be assigned keeps the
-        ' text it had before.
+        ' Errors from the three sums are ignored. With no rows the sums are null and the boxes
+        ' are cleared.
         On Error Resume Next
 
-        tholdqty.Text = dtTable.Compute("sum(HoldQty)", "")
-        treleased.Text = dtTable.Compute("sum(ReleaseQty)", "")
-        tbalance.Text = dtTable.Compute("sum(BalanceQty)", "")
+        tholdqty.Text = dtTable.Compute("sum(HoldQty)", "") & ""
+        treleased.Text = dtTable.Compute("sum(ReleaseQty)", "") & ""
+        tbalance.Text = dtTable.Compute("sum(BalanceQty)", "") & ""
 
         On Error GoTo 0
 
@@ -300,6 +302,7 @@ Public Class WMSViewHold
             With frmX_1
                 .WebBrowser1.DocumentText = DocText
                 .ShowDialog()
+                .Dispose()
             End With
         End If
     End Sub

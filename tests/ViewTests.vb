@@ -27,7 +27,7 @@ Partial Public Class ViewTests
     <Test>
     Public Sub FiltersAndStatusNarrowTheGridAndTotals()
         Dim frm = Opened(New WMSViewHold)
-        For Each box In {Tuple.Create(frm.findvoch, "1002", "12/0/12"), Tuple.Create(frm.findinvno, "501", "15/4/11"),
+        For Each box In {Tuple.Create(frm.findvoch, "none", "0/0/0"), Tuple.Create(frm.findvoch, "1002", "12/0/12"), Tuple.Create(frm.findinvno, "501", "15/4/11"),
                             Tuple.Create(frm.FindAcct, "Blue", "12/0/12"), Tuple.Create(frm.finditemcode, "ITM002", "5/0/5"),
                             Tuple.Create(frm.FindItem, "Rice", "14/4/10")}
             box.Item1.Text = box.Item2
@@ -100,6 +100,8 @@ Partial Public Class ViewTests
 
     <Test>
     Public Sub ReleaseStockOpensTheRowsDocumentAndReloadsAfterASave()
+        ' Outward document 1002 carries no invoice number.
+        Sql("update glmast set refno=null where vochno='1002'")
         Dim frm = Opened(New WMSViewHold)
         frm.DataGridView1.CurrentCell = frm.DataGridView1.Rows(2).Cells(1)
         Dim sOpened As String = ""
