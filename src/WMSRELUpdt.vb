@@ -438,7 +438,7 @@ Public Class WMSRELUpdt
                     mQuery = "Update glmast" & sYearTag & " set "
                     mQuery = mQuery & "iscancel=1,"
                     mQuery = mQuery & "cancuser='" & SqlText(sUserId) & "',"
-                    mQuery = mQuery & "cancdttm='" & Format(Now, "yyyy/MM/dd hh:mm") & "' "
+                    mQuery = mQuery & "cancdttm='" & Format(Now, "yyyy/MM/dd HH:mm") & "' "
                     mQuery = mQuery & "Where vochtype='" & SqlText(vochtype.Text) & "' and vochno='" & SqlText(vochno.Text) & "' and brancode=" & Val(brancode.Text) & " "
                     mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
                 End If
@@ -487,6 +487,14 @@ Public Class WMSRELUpdt
             misErrors = misErrors + 1
         End If
 
+        ' No line may release more than the balance on hold that it shows.
+        For Each row As DataGridViewRow In DataGridView1.Rows
+            If misErrors <= 0 And Math.Abs(Val(row.Cells("releaseqty").Value)) > Math.Abs(Val(row.Cells("holdqty").Value)) Then
+                ans = MsgBox("Release-Qty is more than Balance Hold-Qty", MsgBoxStyle.OkOnly, "WARNING")
+                misErrors = misErrors + 1
+            End If
+        Next
+
         If misErrors > 0 Then
             vochdate.Focus()
             Exit Sub
@@ -527,7 +535,7 @@ Public Class WMSRELUpdt
                 "(brancode,vochtype,vochno,iscancel,cancuser,cancdttm,entruser,entrdttm) "
             mQuery = mQuery & "Values(" & Val(brancode.Text) & ",'" & SqlText(vochtype.Text) & "',"
             mQuery = mQuery & "'" & SqlText(vochno.Text) & "',"
-            mQuery = mQuery & "0,'','','" & SqlText(sUserId) & "','" & Format(Now, "yyyy/MM/dd hh:mm") & "'"
+            mQuery = mQuery & "0,'','','" & SqlText(sUserId) & "','" & Format(Now, "yyyy/MM/dd HH:mm") & "'"
             mQuery = mQuery & ")"
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
             If Len(Trim(mErrMessage)) <= 0 Then
@@ -556,7 +564,7 @@ Public Class WMSRELUpdt
             ' Saving always clears the cancel fields on the header.
             mQuery = mQuery & "iscancel=0,cancuser='',cancdttm='',"
             mQuery = mQuery & "updtuser='" & SqlText(sUserId) & "',"
-            mQuery = mQuery & "updtdttm='" & Format(Now, "yyyy/MM/dd hh:mm") & "' "
+            mQuery = mQuery & "updtdttm='" & Format(Now, "yyyy/MM/dd HH:mm") & "' "
             mQuery = mQuery & "where vochtype='" & SqlText(vochtype.Text) & "' and vochno='" & SqlText(vochno.Text) & "' "
             mQuery = mQuery & "and brancode=" & Val(brancode.Text) & " "
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
@@ -1061,6 +1069,7 @@ sysend:
         With RptFrm
             .WebBrowser1.DocumentText = mHtml
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Function ConvertToHtmlFile(myTable As DataTable) As String

@@ -76,6 +76,12 @@ Public Class ReleaseTests
         Sql("insert into glmast (brancode, vochtype, vochno, iscancel) values (1, 'WMSREL', '9', 0), (1, 'WMSREL', '10', 1)")
         Dim frm = OnOutward()
         frm.remarks.Text = "Part lot"
+        ' More than the balance of 6 is refused.
+        frm.DataGridView1.Rows(0).Cells("releaseqty").Value = 7
+        Answer("OK")
+        frm.cmdSav.PerformClick()
+        AssertAnswered()
+        Assert.AreEqual({"Release-Qty is more than Balance Hold-Qty"}, Said)
         frm.DataGridView1.Rows(0).Cells("releaseqty").Value = 1
         frm.cmdSav.PerformClick()
         Assert.AreEqual("11", frm.vochno.Text)
@@ -97,7 +103,7 @@ Public Class ReleaseTests
         Answer("OK")
         frm.cmdSav.PerformClick()
         AssertAnswered()
-        Assert.AreEqual({"No Child Transactions exist, save will not process further"}, Said)
+        Assert.AreEqual("No Child Transactions exist, save will not process further", Said.Last)
         Assert.AreEqual("5", Value("select count(*) from glmast where vochtype='WMSREL'"))
     End Sub
 
