@@ -91,7 +91,7 @@ Public MustInherit Class FormTest
     End Function
 
     Private Sub Press(ByVal f As Form, ByVal sButton As String)
-        Said.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+        Said.Add(CStr(ReadPrivate(f, "msgbox_text")))
         For Each btn As Button In f.Controls.OfType(Of Button)()
             If btn.Text.Replace("&", "") = sButton Then btn.PerformClick() : Return
         Next
