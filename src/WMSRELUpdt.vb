@@ -73,8 +73,8 @@ Public Class WMSRELUpdt
     ''' Those fields must be filled in before the form is shown, because every query below filters
     ''' on them.
     ''' </summary>
-    Private Sub POUpdtPUR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim z, rsAccts As DataTable
+    Private Sub WMSRELUpdt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim rsRefDoc, rsAccts As DataTable
         Dim mVersion As String = ""
         Dim filename As String
         Dim Vers As Object
@@ -112,17 +112,17 @@ Public Class WMSRELUpdt
         ' The customer and invoice reference are copied from the outward document's header. If
         ' that header is not found, both fields keep their current text.
         mQuery = "Select * from glmast" & sYearTag & " where brancode=" & Val(refbrancode.Text) & " and vochtype='" & SqlText(refvochtype.Text) & "' and vochno='" & SqlText(refvochno.Text) & "'  "
-        z = getdata(dsnCompType, dsnCompStr, mQuery)
+        rsRefDoc = getdata(dsnCompType, dsnCompStr, mQuery)
 
-        If z.Rows.Count >= 1 Then
-            If IsDBNull(z.Rows(0).Item("corrcode")) Then
+        If rsRefDoc.Rows.Count >= 1 Then
+            If IsDBNull(rsRefDoc.Rows(0).Item("corrcode")) Then
             Else
-                corrcode.Text = z.Rows(0).Item("corrcode")
+                corrcode.Text = rsRefDoc.Rows(0).Item("corrcode")
             End If
 
-            If IsDBNull(z.Rows(0).Item("refno")) Then
+            If IsDBNull(rsRefDoc.Rows(0).Item("refno")) Then
             Else
-                refno.Text = z.Rows(0).Item("refno")
+                refno.Text = rsRefDoc.Rows(0).Item("refno")
             End If
         End If
         corrdesc.Text = ""
@@ -230,7 +230,7 @@ Public Class WMSRELUpdt
     End Sub
 
     Private Sub RefrForm()
-        Dim z, rsAccts As DataTable
+        Dim rsRefDoc, rsAccts As DataTable
 
         ' The fields are cleared on every refresh in view mode and when starting a new document.
         ' In edit mode on a loaded document they are left alone, so the user's edits survive.
@@ -251,16 +251,16 @@ Public Class WMSRELUpdt
                     ' document's date, so consecutive entries keep the same date.
                     vochdate.Value = Format(mCurrDate, sDTDefaultFMT).ToString
                     mQuery = "Select * from glmast" & sYearTag & " where brancode=" & Val(refbrancode.Text) & " and vochtype='" & SqlText(refvochtype.Text) & "' and vochno='" & SqlText(refvochno.Text) & "'  "
-                    z = getdata(dsnCompType, dsnCompStr, mQuery)
-                    If z.Rows.Count >= 1 Then
-                        If IsDBNull(z.Rows(0).Item("corrcode")) Then
+                    rsRefDoc = getdata(dsnCompType, dsnCompStr, mQuery)
+                    If rsRefDoc.Rows.Count >= 1 Then
+                        If IsDBNull(rsRefDoc.Rows(0).Item("corrcode")) Then
                         Else
-                            corrcode.Text = z.Rows(0).Item("corrcode")
+                            corrcode.Text = rsRefDoc.Rows(0).Item("corrcode")
                         End If
 
-                        If IsDBNull(z.Rows(0).Item("refno")) Then
+                        If IsDBNull(rsRefDoc.Rows(0).Item("refno")) Then
                         Else
-                            refno.Text = z.Rows(0).Item("refno")
+                            refno.Text = rsRefDoc.Rows(0).Item("refno")
                         End If
                     End If
                     corrdesc.Text = ""
@@ -433,7 +433,7 @@ Public Class WMSRELUpdt
                 mQuery = mQuery & "Where vochtype='" & SqlText(vochtype.Text) & "' and vochno='" & SqlText(vochno.Text) & "' and brancode=" & Val(brancode.Text) & " "
                 mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
 
-                ''update glhmast
+                ''update glmast
                 If Len(Trim(mErrMessage)) <= 0 Then
                     mQuery = "Update glmast" & sYearTag & " set "
                     mQuery = mQuery & "iscancel=1,"
@@ -530,7 +530,7 @@ Public Class WMSRELUpdt
         If check_tranexist(dsnCompType, dsnCompStr, "glmast" & sYearTag & "", mQuery) Then
             ''already exist, do nothing
         Else
-            ''insert glhmast
+            ''insert glmast
             mQuery = "Insert Into glmast" & sYearTag & _
                 "(brancode,vochtype,vochno,iscancel,cancuser,cancdttm,entruser,entrdttm) "
             mQuery = mQuery & "Values(" & Val(brancode.Text) & ",'" & SqlText(vochtype.Text) & "',"
@@ -546,7 +546,7 @@ Public Class WMSRELUpdt
             End If
 
         End If
-        ''update glhmast
+        ''update glmast
         If Len(Trim(mErrMessage)) <= 0 Then
             mQuery = "Update glmast" & sYearTag & " Set "
             mQuery = mQuery & "vochdate='" & Format(vochdate.Value, "yyyy/MM/dd").ToString & "',"

@@ -46,7 +46,7 @@ Public Class WMSViewHold
     ''' <summary>
     ''' Sets the title, access flags and branch, then loads the first report.
     ''' </summary>
-    Private Sub GLTranlist_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WMSViewHold_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim compo As Object, compocls, compver As String
         Dim tbbranch As DataTable, tbbranch2 As DataTable
         Dim I As Integer, branname As String
@@ -298,8 +298,8 @@ Public Class WMSViewHold
             Me.Cursor = Cursors.Default
 
 
-            Dim frmX_1 As New ShowHTMLRpt
-            With frmX_1
+            Dim RptFrm As New ShowHTMLRpt
+            With RptFrm
                 .WebBrowser1.DocumentText = DocText
                 .ShowDialog()
                 .Dispose()
@@ -307,11 +307,11 @@ Public Class WMSViewHold
         End If
     End Sub
 
-    Private Sub GLTranlist_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub WMSViewHold_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExt.Click
+    Private Sub cmdExt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExt.Click
         Me.Close()
     End Sub
 
@@ -530,11 +530,7 @@ Public Class WMSViewHold
         End If
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handles findinvno. The findvoch box is handled by
-    ''' findvoch_TextChanged_1.
-    ''' </summary>
-    Private Sub findvoch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles findinvno.TextChanged
+    Private Sub findinvno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles findinvno.TextChanged
         ShowReport()
     End Sub
 
@@ -550,7 +546,7 @@ Public Class WMSViewHold
         ShowReport()
     End Sub
 
-    Private Sub findvoch_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles findvoch.TextChanged
+    Private Sub findvoch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles findvoch.TextChanged
         ShowReport()
     End Sub
 
