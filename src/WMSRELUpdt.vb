@@ -38,7 +38,7 @@ Public Class WMSRELUpdt
         Dim keyPressed As Keys
         keyPressed = CType(msg.WParam.ToInt32(), Keys)
         If keyPressed = Keys.Enter Then
-            Select Case Me.ActiveControl.GetType().Name.Trim.ToString.ToUpper
+            Select Case Me.ActiveControl.GetType().Name.Trim.ToUpper
                 Case "NumericUpDown".ToUpper
                     SendKeys.Send("{tab}")
                     ProcessCmdKey = True
@@ -91,10 +91,10 @@ Public Class WMSRELUpdt
         ' sAccess is read by position: 1 is add, 2 is edit, 3 is delete, 4 is print, and "1"
         ' grants the right. Mid past the end of the string returns "", so a short string denies
         ' the missing rights.
-        AlowAdd = IIf(Mid(sAccess, 1, 1) = "1", True, False)
-        AlowEdt = IIf(Mid(sAccess, 2, 1) = "1", True, False)
-        AlowDel = IIf(Mid(sAccess, 3, 1) = "1", True, False)
-        AlowPrnt = IIf(Mid(sAccess, 4, 1) = "1", True, False)
+        AlowAdd = Mid(sAccess, 1, 1) = "1"
+        AlowEdt = Mid(sAccess, 2, 1) = "1"
+        AlowDel = Mid(sAccess, 3, 1) = "1"
+        AlowPrnt = Mid(sAccess, 4, 1) = "1"
 
 
         ActiInit = Nothing
@@ -153,7 +153,6 @@ Public Class WMSRELUpdt
         mFindQuery = mFindQuery & "and refbrancode=" & Val(refbrancode.Text) & " and refvochtype='" & SqlText(Trim(refvochtype.Text)) & "' and refvochno='" & SqlText(Trim(refvochno.Text)) & "' "
         mFindQuery = mFindQuery & "order by vochno "
 
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = getdata(dsnCompType, dsnCompStr, mFindQuery)
         GridFind.DataSource = dtFindHelpData.DefaultView
         SetupGridFindView()
@@ -249,7 +248,7 @@ Public Class WMSRELUpdt
                     vochno.Text = "**NEW**"
                     ' A new document defaults to mCurrDate. After a save that becomes the saved
                     ' document's date, so consecutive entries keep the same date.
-                    vochdate.Value = Format(mCurrDate, sDTDefaultFMT).ToString
+                    vochdate.Value = Format(mCurrDate, sDTDefaultFMT)
                     mQuery = "Select * from glmast" & sYearTag & " where brancode=" & Val(refbrancode.Text) & " and vochtype='" & SqlText(refvochtype.Text) & "' and vochno='" & SqlText(refvochno.Text) & "'  "
                     rsRefDoc = getdata(dsnCompType, dsnCompStr, mQuery)
                     If rsRefDoc.Rows.Count >= 1 Then
@@ -290,7 +289,7 @@ Public Class WMSRELUpdt
                         remarks.Text = IIf(IsDBNull(dref.Rows(0).Item("remarks")) = True, "", dref.Rows(0).Item("remarks"))
                         If IsDBNull(dref.Rows(0).Item("vochdate")) Then
                         Else
-                            vochdate.Value = Format(dref.Rows(0).Item("vochdate"), sDTDefaultFMT).ToString
+                            vochdate.Value = Format(dref.Rows(0).Item("vochdate"), sDTDefaultFMT)
                         End If
 
                         If IsDBNull(dref.Rows(0).Item("refno")) Then
@@ -316,7 +315,7 @@ Public Class WMSRELUpdt
 
         TabControl1.SelectedTab = TabPage1
         ' The date can be changed only in entry mode and only when sEdtdateAlow is at least 1.
-        vochdate.Enabled = If(IIf(AddMode >= 1 And sEdtdateAlow >= 1, True, False) = True, True, False)
+        vochdate.Enabled = AddMode >= 1 And sEdtdateAlow >= 1
         remarks.ReadOnly = IIf(AddMode >= 1, False, True)
         DataGridView1.ReadOnly = IIf(AddMode >= 1, False, True)
         refno.ReadOnly = True
@@ -352,8 +351,8 @@ Public Class WMSRELUpdt
         cmdExt.Enabled = True
         If AddMode = Nothing Then
             cmdNew.Enabled = AlowAdd
-            cmdEdt.Enabled = IIf(AlowEdt = True And CurRec > 0 And isCancel.Visible = False, True, False)
-            cmdDel.Enabled = IIf(AlowDel = True And CurRec > 0 And isCancel.Visible = False, True, False)
+            cmdEdt.Enabled = AlowEdt And CurRec > 0 And Not isCancel.Visible
+            cmdDel.Enabled = AlowDel And CurRec > 0 And Not isCancel.Visible
             cmdSav.Enabled = False
             cmdRev.Enabled = False
             cmdExt.Enabled = True
@@ -471,7 +470,6 @@ Public Class WMSRELUpdt
         Dim ans As VariantType
         Dim cIsValidPeriod As Boolean
         Dim mholdqty, mreleaseqty As Double
-        Dim [cDate] As Date
         RefrTotal()
         misErrors = Nothing
 
@@ -499,7 +497,6 @@ Public Class WMSRELUpdt
             vochdate.Focus()
             Exit Sub
         End If
-        [cDate] = vochdate.Value
         ' ChckPerd decides whether the date falls in an open period. Nothing is written until it
         ' passes.
         cIsValidPeriod = ChckPerd(vochdate.Value)
@@ -549,7 +546,7 @@ Public Class WMSRELUpdt
         ''update glmast
         If Len(Trim(mErrMessage)) <= 0 Then
             mQuery = "Update glmast" & sYearTag & " Set "
-            mQuery = mQuery & "vochdate='" & Format(vochdate.Value, "yyyy/MM/dd").ToString & "',"
+            mQuery = mQuery & "vochdate='" & Format(vochdate.Value, "yyyy/MM/dd") & "',"
             mQuery = mQuery & "corrcode='" & SqlText(corrcode.Text) & "',"
             mQuery = mQuery & "corrdesc='" & Replace(corrdesc.Text, "'", "''") & "',"
             mQuery = mQuery & "prtyname='" & Replace(corrdesc.Text, "'", "''") & "',"
@@ -624,7 +621,7 @@ Public Class WMSRELUpdt
                         ''update wmstran
                         mQuery = "update wmstran" & sYearTag & " set "
 
-                        mQuery = mQuery & "vochdate='" & Format(vochdate.Value, "yyyy/MM/dd").ToString & "',"
+                        mQuery = mQuery & "vochdate='" & Format(vochdate.Value, "yyyy/MM/dd") & "',"
                         If IsDBNull(DataGridView1.Rows(idx).Cells("locacode").Value) Then
                             mQuery = mQuery & "locacode=0,"
                         Else
@@ -784,7 +781,6 @@ sysend:
             .Resizable = DataGridViewTriState.True
             .SortMode = DataGridViewColumnSortMode.NotSortable
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-            .DefaultCellStyle.BackColor = Color.White
             .DefaultCellStyle.BackColor = Color.Lavender
         End With
 
@@ -1049,7 +1045,6 @@ sysend:
         mQuery = mQuery & "where a.brancode=" & Val(brancode.Text) & " "
         mQuery = mQuery & "and a.vochtype='" & SqlText(vochtype.Text) & "' "
         mQuery = mQuery & "and a.vochno='" & SqlText(vochno.Text) & "' "
-        rsData = New DataTable("RptTable")
         rsData = getdata(dsnCompType, dsnCompStr, mQuery)
 
         If rsData.Rows.Count <= 0 Then
@@ -1058,8 +1053,7 @@ sysend:
             Exit Sub
         End If
         Me.Cursor = Cursors.Default
-        Dim mHtml As String = ""
-        mHtml = ConvertToHtmlFile(rsData)
+        Dim mHtml As String = ConvertToHtmlFile(rsData)
 
         Me.Cursor = Cursors.Default
 
@@ -1073,7 +1067,6 @@ sysend:
         End With
     End Sub
     Private Function ConvertToHtmlFile(myTable As DataTable) As String
-        Dim mHtml As String = ""
         Dim builder As New StringBuilder()
 
 
@@ -1193,9 +1186,7 @@ sysend:
         ' lists. The query yields tranno, itemcode, itemdesc, pkngunit and qty in that order. That
         ' gives five printed columns, with TRANNO and QTY right-aligned.
         Dim rptcolname, rptcolfrmt As String
-        rptcolname = ""
         rptcolname = "TRANNO,ITEMCODE,ITEMDESC,PKNGUNIT,QTY"
-        rptcolfrmt = ""
         rptcolfrmt = "TRANNO,QTY"
         ''header
         builder.Append("<tr align='center' valign='top'>")
@@ -1299,9 +1290,7 @@ sysend:
 
         builder.Append("</html>")
 
-        mHtml = builder.ToString()
-
-        Return mHtml
+        Return builder.ToString()
     End Function
 
     ''' <summary>

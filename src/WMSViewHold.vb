@@ -24,7 +24,7 @@ Public Class WMSViewHold
             Case Keys.Enter
                 ' Matches the exact type name of the active control, so controls derived from
                 ' TextBox, ComboBox or DateTimePicker keep the normal Enter behaviour.
-                Dim ctr1 As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim ctr1 As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 Select Case ctr1
                     Case "TextBox".ToUpper
                         SendKeys.Send("{tab}")
@@ -68,7 +68,7 @@ Public Class WMSViewHold
         ActiInit = VariantType.Empty
 
         brancode.Text = sBranCode
-        Me.KeyPreview = True : Me.cmdSwBranch.Visible = True : Me.cmdSwBranch.Visible = True
+        Me.KeyPreview = True : Me.cmdSwBranch.Visible = True
 
         CurRec = VariantType.Empty : AddMode = VariantType.Empty
 
@@ -203,7 +203,6 @@ Public Class WMSViewHold
         ' customer name, item code.
         mQuery = mQuery + "order by 1,2,3,4,5,6,7,8 "
 
-        dtTable = New DataTable("RptTable")
         dtTable = getdataseq(dsnCompType, dsnCompStr, mQuery)
 
         Me.DataGridView1.DataSource = dtTable.DefaultView
@@ -292,8 +291,7 @@ Public Class WMSViewHold
 
         If destout = 1 Or destout = 2 Then
             Me.Cursor = Cursors.Default
-            Dim DocText As String = ""
-            DocText = ConvertToHtmlFile()
+            Dim DocText As String = ConvertToHtmlFile()
 
             Me.Cursor = Cursors.Default
 
@@ -336,7 +334,6 @@ Public Class WMSViewHold
     ''' copies the three total boxes.
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
-        Dim DocText As String = ""
         Dim strHTML As StringBuilder = New StringBuilder
         'DESIGNING HTML DOCUMENTS
         strHTML.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
@@ -353,9 +350,9 @@ Public Class WMSViewHold
 
         strHTML.Append("<center><h3>WMS Hold/Release Stock</center></h3>")
 
-        Dim numCols As String = "", LeUsai As String = ""
+        Dim rptcolname As String = "", rptcolfrmt As String = ""
 
-        numCols = "ROWID,BRANCODE,DOCTYPE,DOCNO,DOCDATE,INVOICENO,CUSTOMERCODE,CUSTOMERNAME,ITEMCODE,ITEMDESC,HOLDQTY,RELEASEQTY,BALANCEQTY" : LeUsai = "" : LeUsai = "ROWID,HOLDQTY,RELEASEQTY,BALANCEQTY"
+        rptcolname = "ROWID,BRANCODE,DOCTYPE,DOCNO,DOCDATE,INVOICENO,CUSTOMERCODE,CUSTOMERNAME,ITEMCODE,ITEMDESC,HOLDQTY,RELEASEQTY,BALANCEQTY" : rptcolfrmt = "ROWID,HOLDQTY,RELEASEQTY,BALANCEQTY"
 
         strHTML.Append("<p class='ex1'>")
         strHTML.Append("<table width='100%' align='center' border='1px' cellpadding='5' cellspacing='0' ")
@@ -456,8 +453,7 @@ Public Class WMSViewHold
         strHTML.Append("</body>")
 
         strHTML.Append("</html>")
-        DocText = strHTML.ToString
-        Return DocText
+        Return strHTML.ToString
 
     End Function
 
