@@ -35,7 +35,7 @@ create table icitems (
 );
 
 -- Document headers: outward documents (WMSOTW) and the releases (WMSREL) that refer to them.
--- The stamps hold '' or 'yyyy/MM/dd hh:mm' text.
+-- The stamps hold '' or 'yyyy/MM/dd HH:mm' text.
 create table glmast (
     brancode integer not null,
     vochtype text not null,
