@@ -1,4 +1,4 @@
-Partial Public Class ViewTests
+Public Class ViewTests
     Inherits FormTest
 
     Private Function Totals(ByVal frm As WMSViewHold) As String
@@ -21,9 +21,7 @@ Partial Public Class ViewTests
         Assert.AreEqual("2 - City Store", frm.cmdSwBranch.Text)
         Assert.AreEqual("15/0/15", Totals(frm))
     End Sub
-End Class
 
-Partial Public Class ViewTests
     <Test>
     Public Sub FiltersAndStatusNarrowTheGridAndTotals()
         Dim frm = Opened(New WMSViewHold)
